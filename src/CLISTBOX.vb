@@ -1,3 +1,4 @@
+Namespace Global.PorCastPlayerControls
 ''' <summary>
 ''' Panel that stacks ListViewItemControl rows top to bottom and keeps at most one of them selected
 ''' through HandleEvent.
@@ -134,7 +135,7 @@ Public Class CListBox
         End Get
         Set(ByVal value As ListViewItemControl)
             If value IsNot Nothing Then
-                ITEMS(0).IsSelected = True
+                HandleEvent(value)
 
             End If
 
@@ -248,3 +249,4 @@ Public Class CListBox
 
     End Sub
 End Class
+End Namespace

@@ -79,15 +79,15 @@ Partial Public Class Form1
         LoadWebSiteLink(WebsiteLinkTypes.LinkTopsites)
     End Sub
 
-    Private Sub RPGToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RPGToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RPGToolStripMenuItem.Click
         LoadWebSiteLink(WebsiteLinkTypes.LinkRPG)
     End Sub
 
-    Private Sub EvsaVoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        LoadWebSiteLink(WebsiteLinkTypes.LinkEvsaVo)
+    Private Sub EvsaVoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MugglesInteractToolStripMenuItem.Click
+        LoadWebSiteLink(WebsiteLinkTypes.LinkMugglesInteract)
     End Sub
 
-    Private Sub ChatToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ChatToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChatToolStripMenuItem.Click
         LoadWebSiteLink(WebsiteLinkTypes.LinkChat)
     End Sub
 
@@ -109,7 +109,7 @@ Partial Public Class Form1
                 LinkURL = "http://www.toplist.example/topsites"
             Case WebsiteLinkTypes.LinkRPG
                 LinkURL = "http://www.roleplay.example/"
-            Case WebsiteLinkTypes.LinkEvsaVo
+            Case WebsiteLinkTypes.LinkMugglesInteract
                 LinkURL = "http://sub.toplist.example/"
             Case WebsiteLinkTypes.LinkChat
                 LinkURL = "http://www.fansite.example/chat/"
@@ -288,7 +288,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub lstPodCasts_ItemActivate(ByVal Item As PorCastPlayerControls.ListViewItemControl)
+    Private Sub lstPodCasts_ItemActivate(ByVal Item As PorCastPlayerControls.ListViewItemControl) Handles lstPodCasts.ItemActivate
         If lstPodCasts.SelectedItem Is Nothing = False Then
             Me.EPISODES_GerneralUpdate()
             PanelArray(2).BringToFront()
@@ -299,7 +299,7 @@ Partial Public Class Form1
         CheckTopMostPanel()
     End Sub
 
-    Private Sub lstPodCasts_SelectedIndexChanged(ByVal Item As PorCastPlayerControls.ListViewItemControl)
+    Private Sub lstPodCasts_SelectedIndexChanged(ByVal Item As PorCastPlayerControls.ListViewItemControl) Handles lstPodCasts.ItemPress
         lblbtnDeleteFeed.Enabled = lstPodCasts.SelectedItem Is Nothing = False
         lblbtnViewEpisodes.Enabled = lblbtnDeleteFeed.Enabled
         lblbtnEdit.Enabled = lblbtnDeleteFeed.Enabled
@@ -597,8 +597,8 @@ Partial Public Class Form1
             For i As Short = 0 To CShort(Me.RSS1.ItemsTotal)
                 feedMp3_ = Me.RSS1.Item_Mp3(i)
                 ' Items with an empty title, or a title starting with three spaces, get no row.
-                If RSS1.Item(i) <> "" And RSS1.Item(i).StartsWith("   ") = False Then
-                    Me.lstEpisodes.AddItem(RSS1.Item(i))
+                If RSS1.Item_Title(i) <> "" And RSS1.Item_Title(i).StartsWith("   ") = False Then
+                    Me.lstEpisodes.AddItem(RSS1.Item_Title(i))
                     ' The mp3 link is attached to the row just added. Rows and links stay paired
                     ' only because both are added in the same pass.
                     Me.lstEpisodes.Item(Me.lstEpisodes.ItemCount - 1).SubText.Add(feedMp3_)
@@ -614,17 +614,17 @@ Partial Public Class Form1
         CheckTopMostPanel()
     End Sub
 
-    Private Sub ErrorViewControl1_OptionPress_EditFeeds()
+    Private Sub ErrorViewControl1_OptionPress_EditFeeds() Handles ErrorViewControl1.OptionPress_EditFeeds
         ' Item 2 pairs with PanelArray(3), the podcast list, so this opens the feed list for
         ' editing.
         Me.DD_cmsDown.Items.Item(2).PerformClick()
     End Sub
 
-    Private Sub ErrorViewControl1_OptionPress_Retry()
+    Private Sub ErrorViewControl1_OptionPress_Retry() Handles ErrorViewControl1.OptionPress_Retry
         LoadFeedEpisodes(PodCastCollection(cboFeedList.SelectedIndex).Path)
     End Sub
 
-    Private Sub lstEpisodes_ItemActivate(ByVal Item As PorCastPlayerControls.ListViewItemControl)
+    Private Sub lstEpisodes_ItemActivate(ByVal Item As PorCastPlayerControls.ListViewItemControl) Handles lstEpisodes.ItemActivate
         LoadEpisode(lstEpisodes.ItemIndex(Item))
         CheckTopMostPanel()
     End Sub
@@ -671,7 +671,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Updates the rating text in field b of an existing entry for the URL, otherwise appends a new
+    ''' Updates the rating text of an existing entry for the URL, otherwise appends a new
     ''' entry. The caller must save for the change to persist.
     ''' </summary>
     Public Sub SetReplaceRating(ByVal Mp3URL As String, ByVal RatingInt As Integer)
@@ -684,7 +684,7 @@ Partial Public Class Form1
             End If
         Next
         If RatingPresent = True Then
-            RatingsCollection(RatingLocation).b = RatingInt.ToString
+            RatingsCollection(RatingLocation).Rating = RatingInt.ToString
         Else
             RatingsCollection.Add(Mp3URL, RatingInt.ToString)
         End If
@@ -700,7 +700,7 @@ Partial Public Class Form1
         For ratingIndex As Integer = 0 To RatingsCollection.Count - 1
             If RatingsCollection(ratingIndex).Mp3URL = Mp3URL Then
                 RatingPresent = True
-                ratingValue = CInt(RatingsCollection(ratingIndex).b)
+                ratingValue = CInt(RatingsCollection(ratingIndex).Rating)
                 Exit For
             End If
         Next

@@ -104,7 +104,7 @@ Partial Public Class Form1
             epd.txtPodCast.Text = NowPodCast_.PodCast_Title
             ' PlayArrayNum is the index of the playing episode in RSS1's item lists, and every
             ' field below reads that same index.
-            epd.txtEpisode.Text = RSS1.Item(PlayArrayNum)
+            epd.txtEpisode.Text = RSS1.Item_Title(PlayArrayNum)
             epd.txtDuration.Text = RSS1.Item_Duration(PlayArrayNum)
             epd.txtReleaseDate.Text = RSS1.Item_Date(PlayArrayNum)
             epd.txtDescription.Text = RSS1.Item_Summary(PlayArrayNum)
@@ -136,6 +136,7 @@ Partial Public Class Form1
             End Try
             pbDownload.Image = pbRes_Download1.Image
         End If
+        notficnTray.ShowBalloonTip(3000)
 
     End Sub
 
@@ -318,7 +319,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub tbsetDockDistance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbsetDockDistance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbsetDockDistance.Scroll
 
         Dim Bolbol As New PersistantStore
         Bolbol.GetMainSettings()
@@ -331,7 +332,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub tbsetDockDistance_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbsetDockDistance_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbsetDockDistance.ValueChanged
         DockDistanceLevel = tbsetDockDistance.Value
     End Sub
 
@@ -355,7 +356,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub cbsetHideOnLink_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbsetHideOnLink_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetHideOnLink.CheckedChanged
         Dim Bolbol As New PersistantStore
         Bolbol.GetMainSettings()
         Bolbol.HideOnLink = cbsetHideOnLink.Checked
@@ -367,7 +368,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub cbsetFading_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbsetFading_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSetFading.CheckedChanged
         Dim Bolbol As New PersistantStore
         Bolbol.GetMainSettings()
         Bolbol.UseFading = cbSetFading.Checked
@@ -385,7 +386,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub llbsetCheckForUpdates_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub llbsetCheckForUpdates_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbsetCheckForUpdates.LinkClicked
         Dim p As New Process
         p.StartInfo.FileName = "http://www.updates.example/pplayer/"
         If HideOnLink Then
@@ -394,7 +395,7 @@ Partial Public Class Form1
         p.Start()
     End Sub
 
-    Private Sub pbsetBackColor_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pbsetBackColor_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbsetBackColor.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             RaiseEvent MouseIsDownOnColor(1)
         End If
@@ -486,7 +487,7 @@ Partial Public Class Form1
 
     Public Delegate Sub MouseIsDownOnColorEventHandler(ByVal Type As Integer)
 
-    Private Sub PlayControl_StatusChange()
+    Private Sub PlayControl_StatusChange() Handles PlayControl.StatusChanged
         ' Shows PlayControl's status text in the state box.
         PlblState.Text = PlayControl.Status()
     End Sub

@@ -1,3 +1,4 @@
+Namespace Global.PorCastPlayerControls
 ''' <summary>
 ''' Row drawn into its own bitmap, which is then set as the BackgroundImage, so every state change
 ''' repaints the whole row.
@@ -36,6 +37,41 @@
     Public Event ItemMouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
     Public Event ItemKeyPress(ByVal sender As Object, ByVal e As KeyEventArgs)
     Public Event ItemMouseWheelChange(ByVal sender As Object, ByVal e As MouseEventArgs)
+
+    Public Sub New(ByVal ItemText As String)
+        Me.New(ItemText, Nothing)
+    End Sub
+
+    Public Sub New(ByVal ItemText As String, ByVal ItemIcon As Icon)
+        OverFlowToolTip = New ToolTip
+        SubText = New Collection
+        AddHandler Me.MouseEnter, AddressOf MouseIsIn
+        AddHandler Me.MouseLeave, AddressOf MouseIsOut
+        AddHandler Me.MouseDown, AddressOf MouseIsDown
+        AddHandler Me.MouseUp, AddressOf MouseIsUp
+        AddHandler Me.MouseMove, AddressOf MouseIsMoved
+        AddHandler Me.MouseWheel, AddressOf MouseWheelChange
+        AddHandler Me.KeyDown, AddressOf KeyIsPressed
+        AddHandler Me.SizeChanged, AddressOf SizeHasChanged
+        ' The fields are set directly, because every property setter redraws and a redraw needs
+        ' the font.
+        pvfntFont = New Font("Microsoft Sans Serif", 8.25!)
+        pvfclForeColor = Color.Black
+        pvdblOpacity = 240
+        pvclrHover1 = Color.AliceBlue
+        pvclrHover2 = Color.LightSteelBlue
+        pvclrDown1 = Color.LightSteelBlue
+        pvclrDown2 = Color.SteelBlue
+        pvclrSelected1 = Color.LightSkyBlue
+        pvclrSelected2 = Color.CornflowerBlue
+        pvclrHoverSel1 = Color.PowderBlue
+        pvclrHoverSel2 = Color.CornflowerBlue
+        pvsizIconSize = New Size(16, 16)
+        pvicoIcon = ItemIcon
+        pvtxtText = ItemText
+        Initilizer()
+        DrawAll(ListViewDrawTypes.Normal)
+    End Sub
 
     Public Sub Initilizer()
         Me.BackColor = Color.Transparent
@@ -272,8 +308,8 @@
         ' Uses a 32-bit ARGB format so the alpha from Opacity is kept; the bitmap is one pixel
         ' larger than the control in each direction.
         gvBit = New Bitmap(Me.Width + 1, Me.Height + 1, Imaging.PixelFormat.Format32bppArgb)
-        gvBG = Graphics.FromImage(gvBit)
         gvBit.MakeTransparent()
+        gvBG = Graphics.FromImage(gvBit)
     End Sub
 
     Private Sub DrawDo(ByVal DrawType As ListViewDrawTypes)
@@ -406,3 +442,4 @@
 
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports System.Drawing.Graphics
 Imports System.Drawing.Drawing2D
 Imports System.Math
 Imports Microsoft
+Namespace Global.PorCastPlayerControls
 
 ''' <summary>
 ''' Panel that hosts three drawn icons (play, pause, stop) over a Windows Media Player instance.
@@ -42,6 +43,16 @@ Public Class PlayControls
   Dim pvStopIsEnabled As Boolean
   Dim pvAutoSyncWithMenuItems As Boolean
   Dim pvAutoSyncUsingIcons As Boolean
+
+  Public Sub New()
+    PBoxPlay = New PictureBox
+    PBoxPause = New PictureBox
+    PBoxStop = New PictureBox
+    ' The icons are drawn into bitmaps of IconSize, which can't be empty, before the designer
+    ' sets their size.
+    pvIconSize = New System.Drawing.Size(10, 10)
+    DoOnLoad()
+  End Sub
 
   Private Sub DoOnLoad()
 
@@ -500,9 +511,10 @@ Public Class PlayControls
 
     Public Property Mute() As Boolean
       Get
-        Return False
+        Return WMPPlayer.settings.mute
       End Get
       Set(ByVal value As Boolean)
+        WMPPlayer.settings.mute = value
       End Set
     End Property
 
@@ -678,3 +690,4 @@ Public Class PlayControls
   End Sub
 
 End Class
+End Namespace

@@ -220,9 +220,10 @@ Public Class RSSReader
                     n = -1
                     fin = True
                 End If
-                ' "</item>" is 7 characters; the next search starts one past its end. When no item
-                ' is found, fin ends the loop before this value matters.
-                iWorking = newEnd + 8
+                ' "</item>" is 7 characters; the next search starts right after it, so an item
+                ' that follows with no space between is still found. When no item is found, fin
+                ' ends the loop before this value matters.
+                iWorking = newEnd + 7
             End While
             ' FeedNumber is the index of the last kept item, one less than the count, and -1 when
             ' none were kept. Without <channel> it is not updated.
