@@ -38,13 +38,13 @@ Public Class PersistantStore
             Return workingDir
         End Get
         Set(ByVal value As String)
-            ' Adds a trailing "\" so file names can be joined straight on. For example,
-            ' "C:\Music\PodCastPlayer" becomes "C:\Music\PodCastPlayer\". A value of Nothing
-            ' throws here.
-            If value.EndsWith("\") Then
+            ' Adds a trailing separator ("\" on Windows) so file names can be joined straight on.
+            ' For example, "C:\Music\PodCastPlayer" becomes "C:\Music\PodCastPlayer\". A value of
+            ' Nothing throws here.
+            If value.EndsWith(Path.DirectorySeparatorChar) Then
                 workingDir = value
             Else
-                workingDir = value.Insert(value.Length, "\")
+                workingDir = value.Insert(value.Length, Path.DirectorySeparatorChar)
             End If
         End Set
     End Property
@@ -384,9 +384,9 @@ Public Class PersistantStore
         valVolume = 11
 
         ' The folder is My Music\PodCastPlayer, created if it is missing. It already ends with
-        ' "\", so the setter adds nothing.
+        ' the separator, so the setter adds nothing.
         Dim strAppPath As String = My.Computer.FileSystem.SpecialDirectories.MyMusic
-        strAppPath = strAppPath & "\PodCastPlayer\"
+        strAppPath = Path.Combine(strAppPath, "PodCastPlayer") & Path.DirectorySeparatorChar
 
         If Not System.IO.Directory.Exists(strAppPath) Then
             System.IO.Directory.CreateDirectory(strAppPath)

@@ -29,6 +29,10 @@ Public Module TestSupport
         Directory.CreateDirectory(Work)
         Environment.CurrentDirectory = Work
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", Path.Combine(Work, "browser.log"))
+        ' Mono keeps the machine registry here instead of under /etc, read once at its first use.
+        If Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") Is Nothing Then
+            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Work, "registry"))
+        End If
     End Sub
 
     Public Sub WriteData(ByVal FileName As String, ByVal ParamArray Lines() As String)
@@ -158,6 +162,8 @@ Public Class LocalServer
     Implements IDisposable
 
     Public ReadOnly Files As New Dictionary(Of String, Byte())
+    ''' <summary>Files sent a kilobyte at a time, slowly enough to be cancelled.</summary>
+    Public ReadOnly SlowFiles As New HashSet(Of String)
     Public ReadOnly BaseURL As String
     Private ReadOnly Listener As New HttpListener
 
@@ -195,7 +201,15 @@ Public Class LocalServer
                     Context.Response.StatusCode = 404
                 Else
                     Context.Response.ContentLength64 = Body.Length
-                    If Context.Request.HttpMethod <> "HEAD" Then Context.Response.OutputStream.Write(Body, 0, Body.Length)
+                    If Context.Request.HttpMethod = "HEAD" Then
+                    ElseIf SlowFiles.Contains(Name) Then
+                        For Start As Integer = 0 To Body.Length - 1 Step 1024
+                            Context.Response.OutputStream.Write(Body, Start, Math.Min(1024, Body.Length - Start))
+                            Thread.Sleep(20)
+                        Next
+                    Else
+                        Context.Response.OutputStream.Write(Body, 0, Body.Length)
+                    End If
                 End If
                 Context.Response.Close()
             Catch ex As Exception
