@@ -10,6 +10,9 @@ Public Class NowPlayingTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Mono's tray icon closes a download notice still up through a wake-up socket that is gone
+        ' by the time the finalizer runs, so the icon is taken down while the window is alive.
+        Player.notficnTray.Visible = False
         Player.Dispose()
         Server.Dispose()
     End Sub
