@@ -92,18 +92,7 @@ Public Module TestSupport
     ''' once it is up, from the message loop the modal dialog runs; the returned handle stops it.
     ''' </summary>
     Public Function WhenShown(Of T As Form)(ByVal Answer As Action(Of T)) As System.Windows.Forms.Timer
-        Dim Watch As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Watch.Tick, Sub()
-                                   For Each Open As Form In Application.OpenForms
-                                       If TypeOf Open Is T AndAlso Open.Visible Then
-                                           Watch.Stop()
-                                           Answer(CType(Open, T))
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        Watch.Start()
-        Return Watch
+        Return WhenShown(Answer, Function(Open) True)
     End Function
 
     ''' <summary>Answers the next message box with the button that has the text given.</summary>
