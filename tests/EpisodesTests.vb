@@ -1,20 +1,11 @@
 ''' <summary>The Episodes panel: a feed chosen in the combo, the error view, and a click on an episode.</summary>
 Public Class EpisodesTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private ReadOnly Player As Form1
+    Inherits PlayerTest
 
     Public Sub New()
-        FreshData()
         WriteMainSettings(AutoPlay:=False)
         WriteData("pcfeeds.pfa", "Alpha||" & Server.AddFeed("alpha", "Alpha One"), "Beta||" & Server.AddFeed("beta", "Beta One", "Beta Two"), "Gone||" & Server.BaseURL & "gone.xml")
         Player = StartPlayer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Player.Dispose()
-        Server.Dispose()
     End Sub
 
     <Fact>

@@ -1,21 +1,6 @@
 ''' <summary>The Now Playing panel: a loaded episode, its album art, links, details and download.</summary>
 Public Class NowPlayingTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private Player As Form1
-
-    Public Sub New()
-        FreshData()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ' Mono's tray icon closes a download notice still up through a wake-up socket that is gone
-        ' by the time the finalizer runs, so the icon is taken down while the window is alive.
-        Player.notficnTray.Visible = False
-        Player.Dispose()
-        Server.Dispose()
-    End Sub
+    Inherits PlayerTest
 
     Private Sub StartOnAlpha(Optional ByVal AlbumArt As Boolean = False)
         WriteMainSettings(AutoPlay:=False, AlbumArt:=AlbumArt)

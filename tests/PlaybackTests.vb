@@ -1,20 +1,11 @@
 ''' <summary>Play, pause and stop, the progress bar and seeking, and the volume.</summary>
 Public Class PlaybackTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private ReadOnly Player As Form1
+    Inherits PlayerTest
 
     Public Sub New()
-        FreshData()
         WriteMainSettings()
         WriteData("pcfeeds.pfa", "Alpha||" & Server.AddFeed("alpha", "alpha1"))
         Player = StartPlayer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Player.Dispose()
-        Server.Dispose()
     End Sub
 
     Private Function Buttons() As Boolean()

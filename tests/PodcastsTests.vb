@@ -1,20 +1,11 @@
 ''' <summary>The Podcasts panel: adding, editing, deleting and searching for feeds, and viewing one.</summary>
 Public Class PodcastsTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private ReadOnly Player As Form1
+    Inherits PlayerTest
 
     Public Sub New()
-        FreshData()
         WriteMainSettings()
         WriteData("pcfeeds.pfa", "Alpha||" & Server.AddFeed("alpha", "Alpha One"), "Beta||" & Server.AddFeed("beta", "Beta One", "Beta Two"))
         Player = StartPlayer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Player.Dispose()
-        Server.Dispose()
     End Sub
 
     <Fact>

@@ -1,20 +1,11 @@
 ''' <summary>Rating episodes with the stars, and resetting the ratings.</summary>
 Public Class RatingTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private ReadOnly Player As Form1
+    Inherits PlayerTest
 
     Public Sub New()
-        FreshData()
         WriteMainSettings(AutoPlay:=False)
         WriteData("pcfeeds.pfa", "Alpha||" & Server.AddFeed("alpha", "alpha1", "alpha2"))
         Player = StartPlayer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Player.Dispose()
-        Server.Dispose()
     End Sub
 
     ''' <summary>How many of the five stars are drawn filled.</summary>

@@ -1,17 +1,10 @@
 ''' <summary>The Settings panel: each setting is saved to mainset.dat and takes effect.</summary>
 Public Class SettingsTests
-    Implements IDisposable
-
-    Private ReadOnly Player As Form1
+    Inherits PlayerTest
 
     Public Sub New()
-        FreshData()
         WriteMainSettings()
         Player = StartPlayer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Player.Dispose()
     End Sub
 
     ''' <summary>The saved line of a setting, in SaveMainSettings' order.</summary>

@@ -145,6 +145,30 @@ Public Module TestSupport
 End Module
 
 ''' <summary>
+''' A test on fresh data with a local server, whose player window is taken down afterwards.
+''' </summary>
+Public MustInherit Class PlayerTest
+    Implements IDisposable
+
+    Protected ReadOnly Server As New LocalServer
+    Protected Player As Form1
+
+    Protected Sub New()
+        FreshData()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Player IsNot Nothing AndAlso Not Player.IsDisposed Then
+            ' Mono's tray icon closes a download notice still up through a wake-up socket that is
+            ' gone by the time the finalizer runs, so the icon is taken down while the window lives.
+            Player.notficnTray.Visible = False
+            Player.Dispose()
+        End If
+        Server.Dispose()
+    End Sub
+End Class
+
+''' <summary>
 ''' An HTTP server on 127.0.0.1 that serves the files a test puts in it, answering HEAD and GET.
 ''' </summary>
 Public Class LocalServer

@@ -1,18 +1,6 @@
 ''' <summary>Start, the dropdown bar, moving, docking, fading, the tray's Go To items and closing.</summary>
 Public Class WindowTests
-    Implements IDisposable
-
-    Private ReadOnly Server As New LocalServer
-    Private Player As Form1
-
-    Public Sub New()
-        FreshData()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If Player IsNot Nothing AndAlso Not Player.IsDisposed Then Player.Dispose()
-        Server.Dispose()
-    End Sub
+    Inherits PlayerTest
 
     <Fact>
     Public Sub StartListsTheSavedFeedsAndTheFirstOnesEpisodesAtTheSavedPlace()
