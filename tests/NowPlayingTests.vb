@@ -73,6 +73,30 @@ Public Class NowPlayingTests
     End Sub
 
     <Fact>
+    Public Sub TheWebsiteButtonOpensThePodcastsSiteAsAWebAddressAndHidesOnLink()
+        StartOnAlpha()
+        Player.cbsetHideOnLink.Checked = True
+        LeftDown(Player.pbWebsite)
+        Assert.Equal({"http://site.example/alpha"}, BrowserLog())
+        Assert.False(Player.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub LinksInTheDetailsDescriptionOpenOnlyForWebAndMailAddresses()
+        StartOnAlpha()
+        LeftDown(Player.pbDetails)
+        Dim Details As EpisodeDetails = Application.OpenForms.OfType(Of EpisodeDetails)().Single()
+        Try
+            For Each Link As String In {"file:///etc/passwd", "http://site.example/alpha1", "mailto:host@site.example"}
+                Raise(Details.txtDescription, "OnLinkClicked", New LinkClickedEventArgs(Link))
+            Next
+            Assert.Equal({"http://site.example/alpha1", "mailto:host@site.example"}, BrowserLog())
+        Finally
+            Details.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DownloadSuggestsTheFileNameAndTypeThenSavesTheEpisodeWithANotice()
         StartOnAlpha()
         Dim Target As String = Path.Combine(Environment.CurrentDirectory, "saved.mp3")

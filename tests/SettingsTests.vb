@@ -87,6 +87,13 @@ Public Class SettingsTests
         Assert.Equal(Centre, Player.DD_pbIcon.BackColor)
     End Sub
 
+    <Fact>
+    Public Sub CheckForUpdatesOpensItsAddress()
+        Dim Updates As LinkLabel = Player.llbsetCheckForUpdates
+        Raise(Updates, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Updates.Links(0)))
+        Assert.Equal({"http://www.updates.example/pplayer/"}, BrowserLog())
+    End Sub
+
     ''' <summary>The CommonDialog that a dialog window belongs to.</summary>
     Private Shared Function FindDialog(Of T)(ByVal Window As Form) As T
         For Each Field As Reflection.FieldInfo In Window.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)

@@ -97,6 +97,25 @@ Public Class WindowTests
         Assert.True(InFront(Player.pnlSettings))
     End Sub
 
+    <Fact>
+    Public Sub TheTraysCommunityLinksOpenTheirSitesAndHideOnLink()
+        WriteMainSettings(HideOnLink:=True)
+        Player = StartPlayer()
+        For Each Item As ToolStripMenuItem In {Player.NewsToolStripMenuItem, Player.ForumsToolStripMenuItem, Player.GalleriesToolStripMenuItem, Player.TopToolStripMenuItem, Player.RPGToolStripMenuItem, Player.MugglesInteractToolStripMenuItem, Player.ChatToolStripMenuItem}
+            Item.PerformClick()
+        Next
+        Assert.Equal({"http://fansite.example/index.php?pf=site/news", "http://board.example/", "http://www.fansite.example/galleries/", "http://www.toplist.example/topsites", "http://www.roleplay.example/", "http://sub.toplist.example/", "http://www.fansite.example/chat/"}, BrowserLog())
+        Assert.False(Player.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheAboutMailLinkOpensTheSupportAddress()
+        WriteMainSettings()
+        Player = StartPlayer()
+        Raise(Player.Label13, "OnClick", EventArgs.Empty)
+        Assert.Equal({"mailto:support@mail.example"}, BrowserLog())
+    End Sub
+
     Private Sub Drag(ByVal FromX As Integer, ByVal FromY As Integer, ByVal ToX As Integer, ByVal ToY As Integer)
         Raise(Player, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, FromX, FromY, 0))
         Raise(Player, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, ToX, ToY, 0))
