@@ -44,6 +44,8 @@ Partial Public Class Form1
         Bolbol.SaveLiveSettings()
         Bolbol.Volume = PlayControl.Volume
         Bolbol.SavePlaySettings()
+        ' A tray icon still up when the program ends is torn down by a finalizer, which Mono can't finish.
+        notficnTray.Visible = False
     End Sub
 
 #End Region
