@@ -81,13 +81,17 @@ Public Class PodcastsTests
     <Fact>
     Public Sub SearchAddsTheChosenFeedAndSelectsItsRow()
         LeftDown(Player.lstPodCasts.Item(0))
+        ' The page comes through the browser engine stand-in from the search service stand-in,
+        ' whose catalogue ranks "Weekly Garden Questions" first for "garden", then "The Back Garden".
         WhenShown(Of SearchForAFeed)(Sub(Search)
-                                         Search.rtbToText.Text = ResultsPage(12)
+                                         Search.txtSearch.Text = "garden"
+                                         Search.Button1.PerformClick()
+                                         WaitFor(Function() Search.lstView.Items.Count > 0)
                                          Search.lstView.Items(1).Selected = True
                                          Search.btnAdd.PerformClick()
                                      End Sub)
         Raise(Player.lblbtnSearchAddFeed, "OnClick", EventArgs.Empty)
-        Assert.Equal("Second Show||http://feeds.example/second.xml", ReadData("pcfeeds.pfa").Last())
+        Assert.Equal("The Back Garden||http://feeds.example/back-garden.xml", ReadData("pcfeeds.pfa").Last())
         Dim Added As ListViewItemControl = Player.lstPodCasts.Item(2)
         Assert.Same(Added, Player.lstPodCasts.SelectedItem)
         Assert.True(Added.IsSelected)
