@@ -8,7 +8,7 @@ Public Class SearchForAFeed
         StartSearch = 0
         pnlLoading.Visible = True
         lstView.Items.Clear()
-        webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & txtSearch.Text & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
+        webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & Uri.EscapeDataString(txtSearch.Text) & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
         ' The list was just cleared, so this disables Add until a row is picked.
         If lstView.SelectedItems.Count > 0 Then
             btnAdd.Enabled = True
@@ -26,25 +26,31 @@ Public Class SearchForAFeed
 
     Private Sub webView_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles webView.DocumentCompleted
         ' The browser only fetches the page; setting this text raises rtbToText_TextChanged, which
-        ' parses the results.
+        ' parses the results. The same text again raises nothing, so the box is emptied first.
+        rtbToText.Text = ""
         rtbToText.Text = webView.Document.Body.InnerText
     End Sub
 
     Private Sub rtbToText_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbToText.TextChanged
         Label2.Text = ""
-        Dim CurStart As Integer = rtbToText.Find("of about", 1, RichTextBoxFinds.None)
-        Dim CurEnd As Integer = rtbToText.Find(" ", CurStart + 9, RichTextBoxFinds.None)
+        Dim CurStart As Integer = -1
+        If rtbToText.TextLength > 0 Then CurStart = rtbToText.Find("of about", 1, RichTextBoxFinds.None)
+        Dim CurEnd As Integer = -1
+        If CurStart > -1 Then CurEnd = rtbToText.Find(" ", CurStart + 9, RichTextBoxFinds.None)
         ' Reads the count after "of about" plus its space, up to the next space: for "of about 57
-        ' results", CurStart + 9 is the "5" and the substring is "57".
-        ResultsNum = rtbToText.Text.Substring(CurStart + 9, CurEnd - (CurStart + 9))
+        ' results", CurStart + 9 is the "5" and the substring is "57". A page without the count,
+        ' such as an empty or error page, has no results.
+        ResultsNum = 0
+        If CurEnd > -1 Then ResultsNum = rtbToText.Text.Substring(CurStart + 9, CurEnd - (CurStart + 9))
         If ResultsNum <= 10 Then
             NumAtTime = ResultsNum
             btnLast.Enabled = False
             btnNext.Enabled = False
         Else
-            NumAtTime = 10
+            ' The last page holds what is left: of 14 results, the page from 10 shows 4.
+            NumAtTime = Math.Min(10, ResultsNum - StartSearch)
             btnLast.Enabled = True
-            btnNext.Enabled = True
+            btnNext.Enabled = StartSearch + 10 < ResultsNum
         End If
         If ResultsNum = 0 Then
             Label2.Text = "Results 0 - 0 of 0"
@@ -69,9 +75,13 @@ Public Class SearchForAFeed
                     lstView.Items.Add(rtbToText.Lines(i - 2))
                 ElseIf rtbToText.Lines(i - 5).Length > 5 Then
                     lstView.Items.Add(rtbToText.Lines(i - 5))
+                Else
+                    ' A feed without a title line gets no row.
+                    Continue For
                 End If
-                ' Drops the last 16 characters of the title line just added.
-                lstView.Items(lstView.Items.Count - 1).Text = lstView.Items(lstView.Items.Count - 1).Text.Substring(0, lstView.Items(lstView.Items.Count - 1).Text.Length - 16)
+                ' Drops the last 16 characters, the note after the title, from a title line long
+                ' enough to hold them.
+                If lstView.Items(lstView.Items.Count - 1).Text.Length >= 16 Then lstView.Items(lstView.Items.Count - 1).Text = lstView.Items(lstView.Items.Count - 1).Text.Substring(0, lstView.Items(lstView.Items.Count - 1).Text.Length - 16)
                 lstView.Items(lstView.Items.Count - 1).SubItems.Add(CurURl)
             End If
         Next
@@ -91,7 +101,7 @@ Public Class SearchForAFeed
         StartSearch = StartSearch + 10
         pnlLoading.Visible = True
         lstView.Items.Clear()
-        webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & txtSearch.Text & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
+        webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & Uri.EscapeDataString(txtSearch.Text) & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
     End Sub
 
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
@@ -100,7 +110,7 @@ Public Class SearchForAFeed
             StartSearch = StartSearch - 10
             pnlLoading.Visible = True
             lstView.Items.Clear()
-            webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & txtSearch.Text & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
+            webView.Navigate("http://www.podcastsearchservice.com/index.php?keywords=" & Uri.EscapeDataString(txtSearch.Text) & "&sort=" & SortRels(cboSortOrder.SelectedIndex) & "&format=rssopml&start=" & StartSearch)
         End If
     End Sub
 

@@ -87,6 +87,9 @@ Public Class PodcastsTests
                                          Search.txtSearch.Text = "garden"
                                          Search.Button1.PerformClick()
                                          WaitFor(Function() Search.lstView.Items.Count > 0)
+                                         ' The same search again gives the same page, read again.
+                                         Search.Button1.PerformClick()
+                                         WaitFor(Function() Search.lstView.Items.Count > 0)
                                          Search.lstView.Items(1).Selected = True
                                          Search.btnAdd.PerformClick()
                                      End Sub)
@@ -115,14 +118,19 @@ Public Class PodcastsTests
             Assert.Equal(10, Search.StartSearch)
             Assert.Equal(0, Search.lstView.Items.Count)
             Search.rtbToText.Text = ResultsPage(12) & vbLf
-            Assert.Equal("Results 11 - 20 of 12", Search.Label2.Text)
+            Assert.Equal("Results 11 - 12 of 12", Search.Label2.Text)
             Assert.True(Search.btnLast.Enabled)
+            Assert.False(Search.btnNext.Enabled)
 
             Search.StartSearch = 0
             Search.rtbToText.Text = ResultsPage(7)
             Assert.Equal("Results 1 - 7 of 7", Search.Label2.Text)
             Assert.False(Search.btnNext.Enabled)
             Assert.False(Search.btnLast.Enabled)
+
+            ' A page without the count, such as an error page, has no results.
+            Search.rtbToText.Text = "Service unavailable"
+            Assert.Equal("Results 0 - 0 of 0", Search.Label2.Text)
         End Using
     End Sub
 
