@@ -81,9 +81,9 @@ Public Class CListBox
         End Get
         Set(ByVal value As Integer)
             Dim TheItem As ListViewItemControl
-            pvintTransparency = value
             ' The value becomes the alpha of every row's background, so only 0 to 255 is accepted.
             If value >= 0 And value <= 255 Then
+                pvintTransparency = value
                 For Each TheItem In ITEMS
                     TheItem.Opacity = value
                 Next
@@ -106,6 +106,10 @@ Public Class CListBox
         Set(ByVal value As ListViewItemControl)
             If Index < ITEMS.Count Then
                 ITEMS(Index) = value
+                ' The new row takes clicks through HandleEvent and is laid out like an added one.
+                AddHandler value.ItemPress, AddressOf HandleEvent
+                AddHandler value.ItemActivate, AddressOf HandleItemActivate
+                ShowAllItems()
             Else
                 Throw New Exception("Out of range exception, " & Index.ToString & " > " & (ITEMS.Count - 1).ToString)
 
@@ -220,8 +224,9 @@ Public Class CListBox
         Dim ConObj As Control
         Dim TheItem As ListViewItemControl
         ' All rows are removed and added again in list order, so the order of the Controls
-        ' collection matches ITEMS.
-        For Each ConObj In Me.Controls
+        ' collection matches ITEMS. The rows are removed from a copy, as removing them while the
+        ' collection itself is walked would skip every other one.
+        For Each ConObj In New ArrayList(Me.Controls)
             Me.Controls.Remove(ConObj)
         Next
 

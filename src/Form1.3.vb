@@ -251,7 +251,7 @@ Partial Public Class Form1
                 LoadPodCastFeeds()
                 DisplayPodCastFeeds()
             End If
-            lblbtnDeleteFeed.Enabled = lstPodCasts.ItemIndex(lstPodCasts.SelectedItem) <> 0
+            lblbtnDeleteFeed.Enabled = lstPodCasts.ItemIndex(lstPodCasts.SelectedItem) <> -1
             lblbtnViewEpisodes.Enabled = lblbtnDeleteFeed.Enabled
             lblbtnEdit.Enabled = lblbtnDeleteFeed.Enabled
         End If

@@ -355,6 +355,8 @@ Namespace Global.PorCastPlayerControls
         gvBG.FillRectangle(SolBrush1, 0, 0, Single.Parse(Me.Width), Single.Parse(Me.Height / 2))
         ' The top half uses colour 1 and the bottom half uses colour 2. Height 19 splits at 9.5.
         gvBG.FillRectangle(SolBrush2, 0, Single.Parse(Me.Height / 2), Single.Parse(Me.Width), Single.Parse(Me.Height / 2))
+        SolBrush1.Dispose()
+        SolBrush2.Dispose()
 
 
         'BUTTON GLOSS
@@ -364,6 +366,7 @@ Namespace Global.PorCastPlayerControls
         ' A 6-pixel band is centred on the split to soften it, spanning 6.5 to 12.5 at height 19.
         ' The brush runs from colour 1 to colour 2 over y 0 to 7 and repeats beyond that.
         gvBG.FillRectangle(LGB, 0, Single.Parse(Me.Height / 2) - 3, Single.Parse(Me.Width), 6)
+        LGB.Dispose()
 
         'ICON DRAWING
         Dim TextLeft As Point
@@ -390,9 +393,9 @@ Namespace Global.PorCastPlayerControls
         Sz = g.MeasureString(TextTMP, Me.ItemFont)
         g.PageUnit = GraphicsUnit.Pixel
         Dim Dot As Boolean = False
-        ' One character is dropped at a time until the text fits within Width - 10. The "..." is
-        ' added after measuring, so it is not counted against that limit.
-        Do Until Sz.Width <= (Me.Width - 10)
+        ' One character is dropped at a time until the text fits within Width - 10, or none is
+        ' left. The "..." is added after measuring, so it is not counted against that limit.
+        Do Until Sz.Width <= (Me.Width - 10) Or TextTMP = ""
             If Sz.Width > (Me.Width - 10) Then
                 TextTMP = TextTMP.Remove(TextTMP.Length - 1, 1)
                 Dot = True
@@ -400,6 +403,7 @@ Namespace Global.PorCastPlayerControls
             Sz = g.MeasureString(TextTMP, Me.ItemFont)
 
         Loop
+        g.Dispose()
         If Dot = True Then
             TextTMP = TextTMP & "..."
             ' The tooltip carries the full text only while it is cut short; otherwise it is
@@ -410,12 +414,18 @@ Namespace Global.PorCastPlayerControls
         End If
 
 
+        Dim TextBrush As New SolidBrush(Me.ItemForeColor)
         gvBG.DrawString _
-        (TextTMP, Me.ItemFont, New SolidBrush(Me.ItemForeColor), TextLeft)
+        (TextTMP, Me.ItemFont, TextBrush, TextLeft)
+        TextBrush.Dispose()
     End Sub
 
     Private Sub DrawFinish()
+        ' The row's last image and the drawing surface are released once the new image shows.
+        Dim OldBit As Image = BackgroundImage
         BackgroundImage = gvBit
+        gvBG.Dispose()
+        If OldBit IsNot Nothing Then OldBit.Dispose()
 
     End Sub
 

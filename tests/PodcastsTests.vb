@@ -134,6 +134,21 @@ Public Class PodcastsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ARowPutInPlaceOfAnotherIsShownAndSelectedAndANarrowRowStillDraws()
+        Dim First As ListViewItemControl = Player.lstPodCasts.Item(0)
+        Dim Gamma As New ListViewItemControl("Gamma")
+        Player.lstPodCasts.Item(1) = Gamma
+        Assert.Equal(New Control() {First, Gamma}, Player.lstPodCasts.Controls.Cast(Of Control)())
+        LeftDown(Gamma)
+        Assert.Same(Gamma, Player.lstPodCasts.SelectedItem)
+
+        ' A redraw releases the row's last image, even at a width that leaves no room for text.
+        Dim Drawn As Image = Gamma.BackgroundImage
+        Gamma.Width = 5
+        Assert.Throws(Of ArgumentException)(Function() Drawn.Width)
+    End Sub
+
     ''' <summary>A results page as the search service's page reads as text: a count, then per
     ''' result a title line ending in a 16 character note, two lines, and the feed line.</summary>
     Private Shared Function ResultsPage(ByVal Count As Integer) As String
