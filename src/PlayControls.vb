@@ -576,6 +576,7 @@ Public Class PlayControls
   ''' </summary>
   Private Sub DRAWALL(ByVal PlayEnabled As Boolean, ByVal PauseEnabled As Boolean, ByVal StopEnabled As Boolean)
 
+    Dim OldBits() As System.Drawing.Bitmap = {dPlayBit, dPauseBit, dStopBit}
     DrawSetup()
     DrawPlay(PlayEnabled)
     DrawPause(PauseEnabled)
@@ -583,6 +584,14 @@ Public Class PlayControls
     DrawFinish()
 
     SyncMenuItems()
+
+    ' The old icons are released once nothing shows them. Without automatic sync, the menu items
+    ' may still show them.
+    If AutomaticallySyncWithMenuItems Then
+      For Each OldBit As System.Drawing.Bitmap In OldBits
+        If OldBit IsNot Nothing Then OldBit.Dispose()
+      Next
+    End If
 
   End Sub
 
@@ -624,9 +633,12 @@ Public Class PlayControls
       pOuterBrush = New System.Drawing.SolidBrush(pvIconDisabledBackColor)
     End If
     dgphPlay.FillPolygon(pOuterBrush, ppoints)
+    pOuterBrush.Dispose()
     ' Only enabled icons get the shadow-colour outline. Disabled ones are a flat fill.
     If Enabled Then
-      dgphPlay.DrawPolygon(New System.Drawing.Pen(pvIconBackShadeColor), ppoints)
+      Using ShadePen As New System.Drawing.Pen(pvIconBackShadeColor)
+        dgphPlay.DrawPolygon(ShadePen, ppoints)
+      End Using
     End If
   End Sub
 
@@ -654,10 +666,13 @@ Public Class PlayControls
     End If
     dgphPause.FillPolygon(pOuterBrush, ppoints1)
     dgphPause.FillPolygon(pOuterBrush, ppoints2)
+    pOuterBrush.Dispose()
 
     If Enabled Then
-      dgphPause.DrawPolygon(New System.Drawing.Pen(pvIconBackShadeColor), ppoints1)
-      dgphPause.DrawPolygon(New System.Drawing.Pen(pvIconBackShadeColor), ppoints2)
+      Using ShadePen As New System.Drawing.Pen(pvIconBackShadeColor)
+        dgphPause.DrawPolygon(ShadePen, ppoints1)
+        dgphPause.DrawPolygon(ShadePen, ppoints2)
+      End Using
     End If
   End Sub
 
@@ -677,9 +692,12 @@ Public Class PlayControls
       pOuterBrush = New System.Drawing.SolidBrush(pvIconDisabledBackColor)
     End If
     dgphStop.FillPolygon(pOuterBrush, ppoints)
+    pOuterBrush.Dispose()
 
     If Enabled Then
-      dgphStop.DrawPolygon(New System.Drawing.Pen(pvIconBackShadeColor), ppoints)
+      Using ShadePen As New System.Drawing.Pen(pvIconBackShadeColor)
+        dgphStop.DrawPolygon(ShadePen, ppoints)
+      End Using
     End If
   End Sub
 
@@ -687,6 +705,9 @@ Public Class PlayControls
     PBoxPlay.Image = dPlayBit
     PBoxPause.Image = dPauseBit
     PBoxStop.Image = dStopBit
+    dgphPlay.Dispose()
+    dgphPause.Dispose()
+    dgphStop.Dispose()
   End Sub
 
 End Class

@@ -20,9 +20,13 @@ Public Class PlaybackTests
         Assert.Equal("Playing", Player.PlblState.Text)
         Assert.Equal({False, True, True, False, True, True}, Buttons())
 
+        Dim PlayingIcon As Image = CType(Player.PlayControl.Controls(0), PictureBox).Image
         LeftDown(Player.PlayControl.Controls(1))
         Assert.Equal("Paused", Player.PlblState.Text)
         Assert.Equal({True, False, True, True, False, True}, Buttons())
+        ' The redraw releases the old icons; the tray's items show the new ones.
+        Assert.Throws(Of ArgumentException)(Function() PlayingIcon.Width)
+        Assert.Same(CType(Player.PlayControl.Controls(0), PictureBox).Image, Player.PlayToolStripMenuItem.Image)
 
         Player.StopToolStripMenuItem.PerformClick()
         Assert.Equal("Stopped", Player.PlblState.Text)
