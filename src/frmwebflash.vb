@@ -164,10 +164,10 @@ Public Class RSSReader
 
                     iiiStart = FeedContent.IndexOf("<enclosure url=", newStart, newEnd - newStart)
                     If iiiStart > -1 Then
-                        lengthStart = FeedContent.IndexOf("/>", iiiStart)
-                        ' The slice runs from "<enclosure url=" up to and including "/>", hence
-                        ' the +2.
-                        sLink = FeedContent.Substring(iiiStart, lengthStart - iiiStart + 2)
+                        lengthStart = FeedContent.IndexOf(">", iiiStart)
+                        ' The slice runs from "<enclosure url=" up to and including the ">" that
+                        ' ends the tag, with or without a closing tag after it, hence the +1.
+                        sLink = FeedContent.Substring(iiiStart, lengthStart - iiiStart + 1)
                         ' When a type= attribute is present, ".mp3" is looked for only before it.
                         Dim iIsSWF As Integer = sLink.LastIndexOf("type=")
                         If iIsSWF = -1 Then

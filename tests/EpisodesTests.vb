@@ -29,6 +29,12 @@ Public Class EpisodesTests
         Assert.Equal("", Reader.Item_Mp3(2) & "")
         Assert.Equal("10:00", Reader.Item_Duration(0))
         Assert.Equal("Mon, 14 Dec 2026", Reader.Item_Date(1))
+
+        ' An enclosure with a closing tag gives its own mp3, not the next one's.
+        Server.Add("closed.xml", "<rss><channel><title>Closed</title><item><title>One</title><enclosure url=""" & Server.BaseURL & "one.mp3"" type=""audio/mpeg""></enclosure></item><item><title>Two</title><enclosure url=""" & Server.BaseURL & "two.mp3"" type=""audio/mpeg""/></item></channel></rss>")
+        Dim Closed As New RSSReader
+        Closed.LoadFeed(Server.BaseURL & "closed.xml")
+        Assert.Equal({Server.BaseURL & "one.mp3", Server.BaseURL & "two.mp3"}, {Closed.Item_Mp3(0), Closed.Item_Mp3(1)})
     End Sub
 
     <Fact>
