@@ -14,6 +14,7 @@ Public Class EpisodeDetails
 
 
         processs.Start()
+        processs.Dispose()
 
 
     End Sub

@@ -433,6 +433,8 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Public Sub LoadEpisode(ByVal FeedNumber As Integer)
         Dim Data As New PersistantStore
+        ' The last cover is released, which also frees the file it was read from.
+        If PpbImage.Image IsNot Nothing Then PpbImage.Image.Dispose()
         PpbImage.Image = Nothing
         Dim GetImage_ As Boolean = False
         Dim counter As Integer = 0
@@ -461,8 +463,9 @@ Partial Public Class Form1
         Me.PpbImage.Image = Me.imagesMisc.Images.Item(0)
         If Me.NowPodCast_.PodCast_ImageURL <> "" Then
             ' Tries the cover download at most seven times (counter 1 to 7), each with a 60000 ms
-            ' timeout and overwrite on, so the worst case is about seven minutes before falling
-            ' back to the default image. A failed attempt is swallowed and the loop retries.
+            ' timeout and overwrite on, before falling back to the default image. A host that fails
+            ' or does not answer ends the tries at once; any other failed attempt is swallowed and
+            ' the loop retries.
             Do
                 Try
 
@@ -471,7 +474,7 @@ Partial Public Class Form1
                     If counter < 8 Then
                         ' Each attempt writes to a new numbered file, podcastimage.temp1 to temp7.
                         ' Image.FromFile keeps its file locked until the image is disposed, so a
-                        ' name still held by an earlier cover makes that attempt fail, and the
+                        ' name still held elsewhere makes that attempt fail, and the
                         ' next number is tried.
                         My.Computer.Network.DownloadFile(NowPodCast_.PodCast_ImageURL, Data.WorkingDirectory & "podcastimage.temp" & counter, "", "", False, 60000, True)
                         PpbImage.Visible = True
@@ -493,6 +496,8 @@ Partial Public Class Form1
                         Me.PpbImage.Image = imagesMisc.Images.Item(0)
                         Exit Do
                     End If
+                Catch ex As System.Net.WebException When ex.Status <> System.Net.WebExceptionStatus.UnknownError
+                    Exit Do
                 Catch ex As Exception
                 End Try
             Loop

@@ -85,9 +85,9 @@ Partial Public Class Form1
     Private Sub pbWebsite_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbWebsite.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             pnlVolume.Visible = False
-            ' A scheme is added so the shell treats the path as a web address for the default
-            ' browser rather than as a local file.
-            If WebsitePath.StartsWith("http://") = False Then
+            ' A scheme is added, unless it has one, so the shell treats the path as a web address
+            ' for the default browser rather than as a local file.
+            If WebsitePath.StartsWith("http://") = False And WebsitePath.StartsWith("https://") = False Then
                 WebsitePath = "http://" & WebsitePath
             End If
             Dim p As New Process
@@ -119,6 +119,8 @@ Partial Public Class Form1
         ' Clearing isBusy first means the next click on the download button starts a new download
         ' instead of cancelling. Both outcomes below restore the idle download image.
         isBusy = False
+        ' A cancelled download's file, named by its token, is deleted once the download lets go of it.
+        If e.Cancelled AndAlso System.IO.File.Exists(e.UserState) Then Kill(e.UserState)
         notficnTray.BalloonTipTitle = "Downloading Episode"
         notficnTray.BalloonTipText = "Download Complete"
 
@@ -155,7 +157,8 @@ Partial Public Class Form1
             isBusy = False
             Try
                 ' Kill raises an error when the file is missing, hence the existence check. Any
-                ' other failure to delete is ignored so the cancel still completes.
+                ' other failure to delete, such as a file the download still holds, is ignored so
+                ' the cancel still completes; the file is deleted again when the download ends.
                 If System.IO.File.Exists(DownloadFileName) Then
                     Kill(DownloadFileName)
                 End If
@@ -189,7 +192,7 @@ Partial Public Class Form1
                     ' message box before any download starts.
                     uriNew = New Uri(FileName)
 
-                    Me.webClient.DownloadFileAsync(uriNew, fd.FileName)
+                    Me.webClient.DownloadFileAsync(uriNew, fd.FileName, fd.FileName)
                     ToolTip1.SetToolTip(pbDownload, "Cancel Download")
                     pbDownload.Image = pbRes_Download2.Image
                     ' Set only after the download has started, so a cancelled dialog or a bad

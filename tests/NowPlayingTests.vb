@@ -25,6 +25,16 @@ Public Class NowPlayingTests
     End Sub
 
     <Fact>
+    Public Sub ANewEpisodeReleasesTheLastCoverAndAsksAFailingHostOnce()
+        StartOnAlpha()
+        Dim FirstCover As Image = Player.PpbImage.Image
+        Server.Files.Remove("alpha.png")
+        Player.LoadEpisode(1)
+        Assert.Throws(Of ArgumentException)(Function() FirstCover.Width)
+        Assert.Equal(2, Server.Asked.Where(Function(Name) Name = "alpha.png").Count())
+    End Sub
+
+    <Fact>
     Public Sub AClickOnTheAlbumArtTogglesItBetweenSmallAndLarge()
         StartOnAlpha()
         Dim Sizes As New List(Of Size)

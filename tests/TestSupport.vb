@@ -177,6 +177,8 @@ Public Class LocalServer
     Public ReadOnly Files As New Dictionary(Of String, Byte())
     ''' <summary>Files sent a kilobyte at a time, slowly enough to be cancelled.</summary>
     Public ReadOnly SlowFiles As New HashSet(Of String)
+    ''' <summary>The names asked for, one a request.</summary>
+    Public ReadOnly Asked As New List(Of String)
     Public ReadOnly BaseURL As String
     Private ReadOnly Listener As New HttpListener
 
@@ -208,6 +210,7 @@ Public Class LocalServer
             Dim Body As Byte() = Nothing
             SyncLock Files
                 Files.TryGetValue(Name, Body)
+                Asked.Add(Name)
             End SyncLock
             Try
                 If Body Is Nothing Then
