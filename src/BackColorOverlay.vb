@@ -116,8 +116,7 @@ Partial Public Class BackColorOverlay
         'I added 2 color which is the same as the parameter color
         'Default Color is white
         Dim clrArray(1) As Color
-        ' The first polygon is filled at alpha 150 of 255 and the second at 50. With only two
-        ' brushes, the file is expected to hold at most two polygons.
+        ' The first polygon is filled at alpha 150 of 255 and every later one at 50.
         clrArray(0) = Color.FromArgb(150, pvColor.R, pvColor.G, pvColor.B)
         clrArray(1) = Color.FromArgb(50, pvColor.R, pvColor.G, pvColor.B)
 
@@ -134,9 +133,11 @@ Partial Public Class BackColorOverlay
                 pt(X).X = points(X).Split(",")(0)
                 pt(X).Y = points(X).Split(",")(1)
             Next
-            Dim brush As New SolidBrush(clrArray(i))
+            Dim brush As New SolidBrush(clrArray(Math.Min(i, 1)))
             IGph.FillPolygon(brush, pt)
+            brush.Dispose()
         Next
+        IGph.Dispose()
     End Sub
 
 End Class

@@ -444,12 +444,14 @@ Partial Public Class Form1
         Dim Setting As New PersistantStore
         Dim OverlayToAdd As New BackColorOverlay(My.Application.Info.DirectoryPath & "\olayer.pnts", pbsetBackColor.BackColor, pbResNewBack.Image)
 
+        ' The old background is released before the new one is built.
+        If Me.BackgroundImage IsNot Nothing Then Me.BackgroundImage.Dispose()
         Me.BackgroundImage = Nothing
         ' The background is rebuilt from the overlay file, the colour and pbResNewBack. Its centre
         ' pixel, (150, 100) for a 300x200 image, then sets the colour of all the buttons.
         Me.BackgroundImage = OverlayToAdd.GetImage
         'Change the back concol of all the buttons
-        ChangeAllColors(New Bitmap(Me.BackgroundImage).GetPixel((Me.BackgroundImage.Size.Width / 2), Me.BackgroundImage.Size.Height / 2))
+        ChangeAllColors(CType(Me.BackgroundImage, Bitmap).GetPixel((Me.BackgroundImage.Size.Width / 2), Me.BackgroundImage.Size.Height / 2))
 
     End Sub
 

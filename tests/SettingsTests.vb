@@ -88,6 +88,15 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub AnOverlayOfThreePolygonsFillsTheThirdLikeTheSecond()
+        Dim Bounds As String = Path.Combine(Environment.CurrentDirectory, "three.pnts")
+        File.WriteAllText(Bounds, "0,0|20,0|20,20|0,20|&0,0|10,0|10,10|0,10|&10,10|20,10|20,20|10,20|&")
+        Dim Back As Bitmap = CType(New BackColorOverlay(Bounds, Color.Blue, New Bitmap(20, 20)).GetImage(), Bitmap)
+        Assert.Equal(Back.GetPixel(5, 5), Back.GetPixel(15, 15))
+        Assert.NotEqual(Back.GetPixel(5, 5), Back.GetPixel(15, 5))
+    End Sub
+
+    <Fact>
     Public Sub CheckForUpdatesOpensItsAddress()
         Dim Updates As LinkLabel = Player.llbsetCheckForUpdates
         Raise(Updates, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Updates.Links(0)))
