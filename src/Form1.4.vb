@@ -247,8 +247,8 @@ Partial Public Class Form1
         Bolbol.SaveMainSettings()
 
         ' The choice is saved before the registry is touched. A failure here is ignored and leaves
-        ' the stored setting changed: HKLM needs administrator rights, the Run key may be absent,
-        ' or the value may not exist when deleting.
+        ' the stored setting changed: HKLM needs administrator rights, or the Run key may be
+        ' absent. A value that is already gone is not deleted again.
         Try
             Dim key As RegistryKey
             key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
@@ -256,7 +256,7 @@ Partial Public Class Form1
                 ' The same value name is used to add and to delete, so the two must stay in step.
                 key.SetValue("Sample PodCast Player", Application.ExecutablePath)
             Else
-                key.DeleteValue("Sample PodCast Player")
+                key.DeleteValue("Sample PodCast Player", False)
             End If
             key.Close()
         Catch ex As Exception

@@ -192,11 +192,13 @@ Public Class PersistantStore
     End Sub
 
     ''' <summary>
-    ''' Has no error handler, so a line that is not a number throws. If the file was just created,
-    ''' the current values stay as they are and nothing is written.
+    ''' A line that is not a number, as in a file left empty by an earlier run, keeps that field's
+    ''' current value, and the file is still closed. If the file was just created, the current
+    ''' values stay as they are and nothing is written.
     ''' </summary>
     Public Sub GetLiveSettings()
         If ReadStore("liveset.dat") Then
+            On Error Resume Next
             valLeft = ReadRecord()
             valTop = ReadRecord()
             strTitle = ReadRecord()
@@ -214,7 +216,8 @@ Public Class PersistantStore
 
     Public Sub GetPlaySettings()
         If ReadStore("playset.dat") Then
-            ' Throws if the stored line is empty or not a number.
+            ' A line that is empty or not a number keeps the current volume.
+            On Error Resume Next
             valVolume = CInt(ReadRecord())
             ReadClose()
         End If
