@@ -8,13 +8,13 @@ Public Class EpisodeDetails
             Return
         End If
 
-        Dim processs As New Process
+        Dim LinkProcess As New Process
         ' The URL is passed as the file name so the shell opens the default handler.
-        processs.StartInfo.FileName = e.LinkText
+        LinkProcess.StartInfo.FileName = e.LinkText
 
 
-        processs.Start()
-        processs.Dispose()
+        LinkProcess.Start()
+        LinkProcess.Dispose()
 
 
     End Sub

@@ -83,7 +83,7 @@ Partial Public Class Form1
         LoadWebSiteLink(WebsiteLinkTypes.LinkRPG)
     End Sub
 
-    Private Sub EvsaVoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MugglesInteractToolStripMenuItem.Click
+    Private Sub MugglesInteractToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MugglesInteractToolStripMenuItem.Click
         LoadWebSiteLink(WebsiteLinkTypes.LinkMugglesInteract)
     End Sub
 
@@ -192,14 +192,14 @@ Partial Public Class Form1
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub lblbtnAddFeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblbtnAddFeed.Click
-        Dim grains As New FormAddEditFeed
+        Dim FeedForm As New FormAddEditFeed
         ' The dialog matches the main form's TopMost so it is not hidden behind it.
-        grains.TopMost = Me.TopMost
+        FeedForm.TopMost = Me.TopMost
 
-        grains.Text = "New PodCast Feed"
-        Dim r As DialogResult = grains.ShowDialog
+        FeedForm.Text = "New PodCast Feed"
+        Dim r As DialogResult = FeedForm.ShowDialog
         If r = Windows.Forms.DialogResult.OK Then
-            PodCastCollection.Add(grains.txtName.Text, grains.txtURL.Text)
+            PodCastCollection.Add(FeedForm.txtName.Text, FeedForm.txtURL.Text)
             SavePodCastFeeds()
             LoadPodCastFeeds()
             DisplayPodCastFeeds()
@@ -207,22 +207,22 @@ Partial Public Class Form1
     End Sub
 
     Private Sub lblbtnSearchAddFeed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblbtnSearchAddFeed.Click
-        Dim grains As New SearchForAFeed
-        grains.TopMost = Me.TopMost
+        Dim SearchForm As New SearchForAFeed
+        SearchForm.TopMost = Me.TopMost
 
 
-        Dim r As DialogResult = grains.ShowDialog
+        Dim r As DialogResult = SearchForm.ShowDialog
         If r = DialogResult.OK Then
             Dim isplaying As Integer = 0
 
 
-            Dim str As String = grains.ReturnPodCastURL
+            Dim str As String = SearchForm.ReturnPodCastURL
             Dim start As String
             ' Only leading spaces are removed from the URL returned by the search dialog.
             start = str.TrimStart(New Char() {" "c})
             str = start
 
-            PodCastCollection.Add(grains.ReturnPodCastName, str)
+            PodCastCollection.Add(SearchForm.ReturnPodCastName, str)
             SavePodCastFeeds()
             LoadPodCastFeeds()
             DisplayPodCastFeeds()
@@ -266,18 +266,18 @@ Partial Public Class Form1
     Private Sub lblbtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblbtnEdit.Click
         If lstPodCasts.SelectedItem Is Nothing = False Then
             lblbtnDeleteFeed.Enabled = True
-            Dim grains As New FormAddEditFeed
-            grains.TopMost = Me.TopMost
+            Dim FeedForm As New FormAddEditFeed
+            FeedForm.TopMost = Me.TopMost
 
-            grains.Text = "Edit PodCast Feed"
-            grains.txtName.Text = PodCastCollection(lstPodCasts.ItemIndex(lstPodCasts.SelectedItem)).Name
-            grains.txtURL.Text = PodCastCollection(lstPodCasts.ItemIndex(lstPodCasts.SelectedItem)).Path
+            FeedForm.Text = "Edit PodCast Feed"
+            FeedForm.txtName.Text = PodCastCollection(lstPodCasts.ItemIndex(lstPodCasts.SelectedItem)).Name
+            FeedForm.txtURL.Text = PodCastCollection(lstPodCasts.ItemIndex(lstPodCasts.SelectedItem)).Path
 
-            Dim r As DialogResult = grains.ShowDialog
+            Dim r As DialogResult = FeedForm.ShowDialog
             If r = Windows.Forms.DialogResult.OK Then
                 With PodCastCollection(lstPodCasts.ItemIndex(lstPodCasts.SelectedItem))
-                    .Name = grains.txtName.Text
-                    .Path = grains.txtURL.Text
+                    .Name = FeedForm.txtName.Text
+                    .Path = FeedForm.txtURL.Text
                 End With
                 SavePodCastFeeds()
                 LoadPodCastFeeds()

@@ -55,18 +55,18 @@ Partial Public Class Form1
     ''' exactly 63x68 counts as large and goes back to small. Without an image a click does nothing.
     ''' </summary>
     Private Sub PpbImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PpbImage.Click
-        Dim sty1 As New Size With {.Width = 63, .Height = 68}
-        Dim sty2 As New Size With {.Width = 152, .Height = 140}
-        Dim loc1 As New Point With {.X = 1, .Y = 0}
-        Dim loc2 As New Point With {.X = 1, .Y = 0}
+        Dim SmallSize As New Size With {.Width = 63, .Height = 68}
+        Dim LargeSize As New Size With {.Width = 152, .Height = 140}
+        Dim SmallLocation As New Point With {.X = 1, .Y = 0}
+        Dim LargeLocation As New Point With {.X = 1, .Y = 0}
         If PpbImage.Image IsNot Nothing Then
-            If PpbImage.Size = sty1 Then
-                PpbImage.Size = sty2
-                PpbImage.Location = loc2
+            If PpbImage.Size = SmallSize Then
+                PpbImage.Size = LargeSize
+                PpbImage.Location = LargeLocation
 
             Else
-                PpbImage.Size = sty1
-                PpbImage.Location = loc1
+                PpbImage.Size = SmallSize
+                PpbImage.Location = SmallLocation
             End If
             pnlVolume.Visible = False
         End If
@@ -241,10 +241,10 @@ Partial Public Class Form1
     Private Sub cbsetShowOnStartup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetShowOnStartup.CheckedChanged
         ' Each setting handler loads all stored settings, changes one and saves them all, so the
         ' other settings are kept.
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.ShowOnStart = cbsetShowOnStartup.Checked
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.ShowOnStart = cbsetShowOnStartup.Checked
+        Store.SaveMainSettings()
 
         ' The choice is saved before the registry is touched. A failure here is ignored and leaves
         ' the stored setting changed: HKLM needs administrator rights, or the Run key may be
@@ -252,7 +252,7 @@ Partial Public Class Form1
         Try
             Dim key As RegistryKey
             key = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            If Bolbol.ShowOnStart Then
+            If Store.ShowOnStart Then
                 ' The same value name is used to add and to delete, so the two must stay in step.
                 key.SetValue("Sample PodCast Player", Application.ExecutablePath)
             Else
@@ -265,33 +265,33 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbsetAutoDock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetAutoDock.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.AutoDock = cbsetAutoDock.Checked
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.AutoDock = cbsetAutoDock.Checked
+        Store.SaveMainSettings()
         AutoDock = cbsetAutoDock.Checked
         CheckTopMostPanel()
     End Sub
 
     Private Sub cbsetUsAlbumArtAsBackground_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetUsAlbumArtAsBackground.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.UseAlbumArt = cbsetUsAlbumArtAsBackground.Checked
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.UseAlbumArt = cbsetUsAlbumArtAsBackground.Checked
+        Store.SaveMainSettings()
         Call NowPlayingTransparency(cbsetUsAlbumArtAsBackground.Checked)
     End Sub
 
     Private Sub cbsetOpactity_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetOpactity.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.UseTransparency = cbsetOpactity.Checked
-        Bolbol.SaveMainSettings()
-        If Bolbol.UseTransparency = True Then
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.UseTransparency = cbsetOpactity.Checked
+        Store.SaveMainSettings()
+        If Store.UseTransparency = True Then
             ' The menu is kept 0.1 more opaque than the form, capped at 1. Level 80 gives form 0.8
             ' and menu 0.9, and level 95 leaves both at 0.95.
-            Me.Opacity = Bolbol.TransparencyLevel / 100
+            Me.Opacity = Store.TransparencyLevel / 100
             Dim addone As Double
-            addone = Bolbol.TransparencyLevel / 100
+            addone = Store.TransparencyLevel / 100
             If addone + 0.1 <= 1 Then
                 Me.DD_cmsDown.Opacity = addone + 0.1
             Else
@@ -304,16 +304,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub tbsetOpacity_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbsetOpacity.Scroll
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.TransparencyLevel = tbsetOpacity.Value
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.TransparencyLevel = tbsetOpacity.Value
+        Store.SaveMainSettings()
         ' When transparency is off, the new level is only stored. It takes effect once the check
         ' box is turned on.
-        If Bolbol.UseTransparency = True Then
-            Me.Opacity = Bolbol.TransparencyLevel / 100
+        If Store.UseTransparency = True Then
+            Me.Opacity = Store.TransparencyLevel / 100
             Dim addone As Double
-            addone = Bolbol.TransparencyLevel / 100
+            addone = Store.TransparencyLevel / 100
             If addone + 0.1 <= 1 Then
                 Me.DD_cmsDown.Opacity = addone + 0.1
             Else
@@ -324,14 +324,14 @@ Partial Public Class Form1
 
     Private Sub tbsetDockDistance_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbsetDockDistance.Scroll
 
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.DockDistanceLevel = tbsetDockDistance.Value
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.DockDistanceLevel = tbsetDockDistance.Value
+        Store.SaveMainSettings()
         ' The in-memory distance changes only when auto docking is stored as on, but the slider
         ' value is saved either way.
-        If Bolbol.AutoDock = True Then
-            DockDistanceLevel = Bolbol.DockDistanceLevel
+        If Store.AutoDock = True Then
+            DockDistanceLevel = Store.DockDistanceLevel
         End If
     End Sub
 
@@ -340,19 +340,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbsetAlwaysOnTop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetAlwaysOnTop.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.AlwaysOnTop = cbsetAlwaysOnTop.Checked
-        Bolbol.SaveMainSettings()
-        Me.TopMost = Bolbol.AlwaysOnTop
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.AlwaysOnTop = cbsetAlwaysOnTop.Checked
+        Store.SaveMainSettings()
+        Me.TopMost = Store.AlwaysOnTop
     End Sub
 
     Private Sub cbsetAutoPlay_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetAutoPlay.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.AutoPlay = cbsetAutoPlay.Checked
-        Bolbol.SaveMainSettings()
-        If Bolbol.AutoPlay = True Then
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.AutoPlay = cbsetAutoPlay.Checked
+        Store.SaveMainSettings()
+        If Store.AutoPlay = True Then
             PlayControl.AutoPlay = True
         Else
             PlayControl.AutoPlay = False
@@ -360,11 +360,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbsetHideOnLink_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbsetHideOnLink.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.HideOnLink = cbsetHideOnLink.Checked
-        Bolbol.SaveMainSettings()
-        If Bolbol.HideOnLink = True Then
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.HideOnLink = cbsetHideOnLink.Checked
+        Store.SaveMainSettings()
+        If Store.HideOnLink = True Then
             HideOnLink = True
         Else
             HideOnLink = False
@@ -372,20 +372,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbsetFading_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSetFading.CheckedChanged
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        Bolbol.UseFading = cbSetFading.Checked
-        Bolbol.SaveMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        Store.UseFading = cbSetFading.Checked
+        Store.SaveMainSettings()
     End Sub
 
     Private Sub llbsetResetSettings_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbsetResetSettings.LinkClicked
         ' Only Yes resets; No and Cancel both leave the ratings as they are.
         If MsgBox("Are you sure you would like to reset all episode ratings? This cannot be restored.", MsgBoxStyle.YesNoCancel, "Sample PodCast Player") = MsgBoxResult.Yes Then
-            Dim erb As New PersistantStore
+            Dim Store As New PersistantStore
             Dim Node As Integer = 1
-            erb.WriteStore("ratinglibrary.pfa", True)
+            Store.WriteStore("ratinglibrary.pfa", True)
 
-            erb.WriteClose()
+            Store.WriteClose()
         End If
     End Sub
 
@@ -409,14 +409,14 @@ Partial Public Class Form1
     ''' Type 1 lets the user pick a colour. Any other value only reapplies the stored colour and
     ''' rebuilds the background.
     ''' </summary>
-    Public Sub MIDOC(ByVal Type As Integer) Handles Me.MouseIsDownOnColor
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
+    Public Sub Form1_MouseIsDownOnColor(ByVal Type As Integer) Handles Me.MouseIsDownOnColor
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
 
         If Type = 1 Then
             Dim ColorDialog1 As New ColorDialog
             Dim DialogResult As New DialogResult
-            ColorDialog1.Color = Bolbol.BackColor
+            ColorDialog1.Color = Store.BackColor
             DialogResult = ColorDialog1.ShowDialog()
             If DialogResult = DialogResult.OK Then
                 ' A colour equal to TransparencyKey would make the background see-through, so its
@@ -429,17 +429,17 @@ Partial Public Class Form1
                     Else
                         newcolorint = ColorDialog1.Color.R + 1
                     End If
-                    Bolbol.BackColor = Color.FromArgb(255, newcolorint, ColorDialog1.Color.G, ColorDialog1.Color.B)
+                    Store.BackColor = Color.FromArgb(255, newcolorint, ColorDialog1.Color.G, ColorDialog1.Color.B)
                 Else
-                    Bolbol.BackColor = ColorDialog1.Color
+                    Store.BackColor = ColorDialog1.Color
                 End If
 
-                Bolbol.SaveMainSettings()
+                Store.SaveMainSettings()
             End If
         End If
         ' Runs even when the dialog was cancelled, so the swatch and background always reflect the
         ' stored colour.
-        pbsetBackColor.BackColor = Bolbol.BackColor
+        pbsetBackColor.BackColor = Store.BackColor
 
         Dim Setting As New PersistantStore
         Dim OverlayToAdd As New BackColorOverlay(My.Application.Info.DirectoryPath & "\olayer.pnts", pbsetBackColor.BackColor, pbResNewBack.Image)
@@ -462,19 +462,19 @@ Partial Public Class Form1
     ''' stay within the sliders' ranges. Setting Value from code does not raise Scroll.
     ''' </summary>
     Public Sub StartupSettingsLoad()
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
-        cbsetShowOnStartup.Checked = Bolbol.ShowOnStart
-        cbsetAutoDock.Checked = Bolbol.AutoDock
-        cbsetUsAlbumArtAsBackground.Checked = Bolbol.UseAlbumArt
-        cbsetOpactity.Checked = Bolbol.UseTransparency
-        cbsetAlwaysOnTop.Checked = Bolbol.AlwaysOnTop
-        tbsetOpacity.Value = Bolbol.TransparencyLevel
-        tbsetDockDistance.Value = Bolbol.DockDistanceLevel
-        cbsetAutoPlay.Checked = Bolbol.AutoPlay
-        cbsetHideOnLink.Checked = Bolbol.HideOnLink
-        cbSetFading.Checked = Bolbol.UseFading
-        pbsetBackColor.BackColor = Bolbol.BackColor
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
+        cbsetShowOnStartup.Checked = Store.ShowOnStart
+        cbsetAutoDock.Checked = Store.AutoDock
+        cbsetUsAlbumArtAsBackground.Checked = Store.UseAlbumArt
+        cbsetOpactity.Checked = Store.UseTransparency
+        cbsetAlwaysOnTop.Checked = Store.AlwaysOnTop
+        tbsetOpacity.Value = Store.TransparencyLevel
+        tbsetDockDistance.Value = Store.DockDistanceLevel
+        cbsetAutoPlay.Checked = Store.AutoPlay
+        cbsetHideOnLink.Checked = Store.HideOnLink
+        cbSetFading.Checked = Store.UseFading
+        pbsetBackColor.BackColor = Store.BackColor
         CheckTopMostPanel()
     End Sub
 

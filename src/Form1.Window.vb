@@ -23,27 +23,27 @@ Partial Public Class Form1
         FEEDS_GerneralUpdate()
         EPISODES_GerneralUpdate()
 
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetLiveSettings()
-        Me.Location = New Point(Bolbol.LeftPosition, Bolbol.TopPosition)
+        Dim Store As New PersistantStore
+        Store.GetLiveSettings()
+        Me.Location = New Point(Store.LeftPosition, Store.TopPosition)
         ' The panel that was in front when the window closed comes to the front again.
-        SetTopMostPanel(Bolbol.TitleString)
+        SetTopMostPanel(Store.TitleString)
         CheckTopMostPanel()
-        Bolbol.GetPlaySettings()
-        PlayControl.Volume = Bolbol.Volume
+        Store.GetPlaySettings()
+        PlayControl.Volume = Store.Volume
         CHECKVOLUME()
-        MIDOC(0)
+        Form1_MouseIsDownOnColor(0)
         Me.FadeForm(FormFadeTypes.FadeShow)
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Bolbol As New PersistantStore
-        Bolbol.LeftPosition = Me.Left
-        Bolbol.TopPosition = Me.Top
-        Bolbol.TitleString = DD_lblToDo.Text
-        Bolbol.SaveLiveSettings()
-        Bolbol.Volume = PlayControl.Volume
-        Bolbol.SavePlaySettings()
+        Dim Store As New PersistantStore
+        Store.LeftPosition = Me.Left
+        Store.TopPosition = Me.Top
+        Store.TitleString = DD_lblToDo.Text
+        Store.SaveLiveSettings()
+        Store.Volume = PlayControl.Volume
+        Store.SavePlaySettings()
         ' A tray icon still up when the program ends is torn down by a finalizer, which Mono can't finish.
         notficnTray.Visible = False
     End Sub
@@ -103,14 +103,14 @@ Partial Public Class Form1
     ''' hides it, FadeClose fades it out and closes it. With fading off, each happens at once.
     ''' </summary>
     Public Sub FadeForm(ByVal Fade As FormFadeTypes)
-        Dim Bolbol As New PersistantStore
-        Bolbol.GetMainSettings()
+        Dim Store As New PersistantStore
+        Store.GetMainSettings()
         FadeType = Fade
         If Fade = FormFadeTypes.FadeShow Then
             FadeStart = If(Me.Visible, Me.Opacity, 0)
             FadeEnd = 1
-            If Bolbol.UseTransparency Then
-                FadeEnd = Bolbol.TransparencyLevel / 100
+            If Store.UseTransparency Then
+                FadeEnd = Store.TransparencyLevel / 100
             End If
             Me.Opacity = FadeStart
             Me.Show()
@@ -118,7 +118,7 @@ Partial Public Class Form1
             FadeStart = Me.Opacity
             FadeEnd = 0
         End If
-        If Bolbol.UseFading Then
+        If Store.UseFading Then
             tmrFade.Start()
         Else
             FinishFade()

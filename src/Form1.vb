@@ -176,7 +176,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "Events"
-    Dim rssFeed As New rss.a
+    Dim rssFeed As New rss.rssFeed
 
     ''' <summary>
     ''' RaiseEvent on this event does nothing while no handler is attached, so raisers need no

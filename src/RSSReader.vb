@@ -7,7 +7,7 @@ Imports System.Windows.Forms
 Imports System.Runtime.InteropServices
 Imports PorCastPlayerControls
 Module rss
-    Public Class a
+    Public Class rssFeed
         <XmlElement("channel")> Public channel As New rssChannel
         <XmlAttribute("version")> Public version As String = "2.0"
     End Class

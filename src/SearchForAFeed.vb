@@ -124,10 +124,10 @@ Public Class SearchForAFeed
 
     Function ReturnPodCastURL() As String
         If lstView.SelectedItems.Count > 0 Then
-            Dim e1 As String = lstView.Items(SelectedIndex).SubItems(1).Text
-            If e1.EndsWith("/") Then e1 = e1.Remove(e1.Length - 1)
-            If e1.StartsWith(" ") Then e1 = e1.Remove(0, 1)
-            Return e1
+            Dim FeedURL As String = lstView.Items(SelectedIndex).SubItems(1).Text
+            If FeedURL.EndsWith("/") Then FeedURL = FeedURL.Remove(FeedURL.Length - 1)
+            If FeedURL.StartsWith(" ") Then FeedURL = FeedURL.Remove(0, 1)
+            Return FeedURL
         Else
             Return ""
         End If
