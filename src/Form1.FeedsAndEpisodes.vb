@@ -213,14 +213,8 @@ Partial Public Class Form1
 
         Dim r As DialogResult = SearchForm.ShowDialog
         If r = DialogResult.OK Then
-            Dim isplaying As Integer = 0
-
-
-            Dim str As String = SearchForm.ReturnPodCastURL
-            Dim start As String
             ' Only leading spaces are removed from the URL returned by the search dialog.
-            start = str.TrimStart(New Char() {" "c})
-            str = start
+            Dim str As String = SearchForm.ReturnPodCastURL.TrimStart(New Char() {" "c})
 
             PodCastCollection.Add(SearchForm.ReturnPodCastName, str)
             SavePodCastFeeds()
@@ -393,7 +387,6 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Public Sub EPISODES_GerneralUpdate()
         PodCastCollection.Clear()
-        Dim currentfeed As String
         ' Captured before the items are cleared, since clearing resets the selection to -1.
         Dim current_int As Integer = Me.cboFeedList.SelectedIndex
         LoadPodCastFeeds()
@@ -420,7 +413,6 @@ Partial Public Class Form1
 
             End Try
         End If
-        currentfeed = ""
 
         CheckTopMostPanel()
     End Sub
@@ -436,7 +428,6 @@ Partial Public Class Form1
         ' The last cover is released, which also frees the file it was read from.
         If PpbImage.Image IsNot Nothing Then PpbImage.Image.Dispose()
         PpbImage.Image = Nothing
-        Dim GetImage_ As Boolean = False
         Dim counter As Integer = 0
         PtxtTitle.Text = NowPodCast_.PodCast_Title
         PtxtEpisode.Text = lstEpisodes.Item(FeedNumber).ItemText
@@ -589,10 +580,6 @@ Partial Public Class Form1
             Me.RSS1.Clear()
             RSS1.LoadFeed(FeedURL, True)
 
-            Dim feedTitle_ As String = ""
-            Dim feedWebsite_ As String = ""
-            Dim feedMp3_ As String = ""
-            Dim currentfeed As String = ""
             'Get the podcasts properties.
             Me.NowPodCast_.PodCast_ImageURL = RSS1.FeedImage
             Me.NowPodCast_.PodCast_Author = RSS1.FeedAuthor
@@ -600,13 +587,12 @@ Partial Public Class Form1
             Me.NowPodCast_.PodCast_Website = RSS1.FeedWebsite
             Me.NowPodCast_.PodCast_Copyright = RSS1.FeedCopyright
             For i As Short = 0 To CShort(Me.RSS1.ItemsTotal)
-                feedMp3_ = Me.RSS1.Item_Mp3(i)
                 ' Items with an empty title, or a title starting with three spaces, get no row.
                 If RSS1.Item_Title(i) <> "" And RSS1.Item_Title(i).StartsWith("   ") = False Then
                     Me.lstEpisodes.AddItem(RSS1.Item_Title(i))
                     ' The mp3 link is attached to the row just added. Rows and links stay paired
                     ' only because both are added in the same pass.
-                    Me.lstEpisodes.Item(Me.lstEpisodes.ItemCount - 1).SubText.Add(feedMp3_)
+                    Me.lstEpisodes.Item(Me.lstEpisodes.ItemCount - 1).SubText.Add(Me.RSS1.Item_Mp3(i))
                 End If
             Next
         Catch ex As Exception
@@ -711,7 +697,6 @@ Partial Public Class Form1
         Next
         If RatingPresent = False Then
             ratingValue = 0
-        Else
         End If
         Return ratingValue
     End Function

@@ -382,7 +382,6 @@ Partial Public Class Form1
         ' Only Yes resets; No and Cancel both leave the ratings as they are.
         If MsgBox("Are you sure you would like to reset all episode ratings? This cannot be restored.", MsgBoxStyle.YesNoCancel, "Sample PodCast Player") = MsgBoxResult.Yes Then
             Dim Store As New PersistantStore
-            Dim Node As Integer = 1
             Store.WriteStore("ratinglibrary.pfa", True)
 
             Store.WriteClose()
@@ -415,10 +414,8 @@ Partial Public Class Form1
 
         If Type = 1 Then
             Dim ColorDialog1 As New ColorDialog
-            Dim DialogResult As New DialogResult
             ColorDialog1.Color = Store.BackColor
-            DialogResult = ColorDialog1.ShowDialog()
-            If DialogResult = DialogResult.OK Then
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
                 ' A colour equal to TransparencyKey would make the background see-through, so its
                 ' red channel is moved by one. It goes down at 255 and up otherwise, so (10, 20,
                 ' 30) becomes (11, 20, 30). Alpha is forced to 255.
@@ -441,7 +438,6 @@ Partial Public Class Form1
         ' stored colour.
         pbsetBackColor.BackColor = Store.BackColor
 
-        Dim Setting As New PersistantStore
         Dim OverlayToAdd As New BackColorOverlay(My.Application.Info.DirectoryPath & "\olayer.pnts", pbsetBackColor.BackColor, pbResNewBack.Image)
 
         ' The old background is released before the new one is built.

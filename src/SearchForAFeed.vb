@@ -59,7 +59,6 @@ Public Class SearchForAFeed
             Label2.Text = "Results " & (StartSearch + 1).ToString & " - " & StartSearch + NumAtTime & " of " & ResultsNum
         End If
 
-        Dim CurInt As Integer = CurEnd
         Dim i As Integer = 0
         Dim CurURl As String = ""
         For i = 1 To rtbToText.Lines.Length - 2
