@@ -29,7 +29,7 @@ Namespace Global.PorCastPlayerControls
     Public SubText As Collection
     Private gvBG As Graphics
     Private gvBit As Bitmap
-    ''    _"Events
+    'Events
     Public Event ItemPress(ByVal Item As ListViewItemControl)
     Public Event ItemActivate(ByVal Item As ListViewItemControl)
     Public Event ItemMouseEnter(ByVal sender As Object, ByVal e As EventArgs)
@@ -129,7 +129,7 @@ Namespace Global.PorCastPlayerControls
         DrawAll(ListViewDrawTypes.Normal)
     End Sub
 
-    ''    _"Property/ Methods/ Functions
+    'Property/ Methods/ Functions
     Default Public Property ItemColor(ByVal Color_ As ListViewColorTypes) As Color
         Get
             Select Case Color_
@@ -293,7 +293,7 @@ Namespace Global.PorCastPlayerControls
                 DrawAll(ListViewDrawTypes.Selected)
         End Select
     End Sub
-    ''    _"Drawing Stuff
+    'Drawing Stuff
     Private Sub DrawAll(ByVal DrawType As ListViewDrawTypes)
 
         ' The order is fixed: DrawDo paints onto the bitmap that DrawSetup creates, and DrawFinish
@@ -352,9 +352,9 @@ Namespace Global.PorCastPlayerControls
         Dim SolBrush2 As New SolidBrush _
             (Color.FromArgb(CInt(Me.pvdblOpacity), BGColor2.R, BGColor2.G, BGColor2.B))
         'BG DRAWING
-        gvBG.FillRectangle(SolBrush1, 0, 0, Single.Parse(Me.Width), Single.Parse(Me.Height / 2))
+        gvBG.FillRectangle(SolBrush1, 0, 0, CSng(Me.Width), CSng(Me.Height / 2))
         ' The top half uses colour 1 and the bottom half uses colour 2. Height 19 splits at 9.5.
-        gvBG.FillRectangle(SolBrush2, 0, Single.Parse(Me.Height / 2), Single.Parse(Me.Width), Single.Parse(Me.Height / 2))
+        gvBG.FillRectangle(SolBrush2, 0, CSng(Me.Height / 2), CSng(Me.Width), CSng(Me.Height / 2))
         SolBrush1.Dispose()
         SolBrush2.Dispose()
 
@@ -365,7 +365,7 @@ Namespace Global.PorCastPlayerControls
 
         ' A 6-pixel band is centred on the split to soften it, spanning 6.5 to 12.5 at height 19.
         ' The brush runs from colour 1 to colour 2 over y 0 to 7 and repeats beyond that.
-        gvBG.FillRectangle(LGB, 0, Single.Parse(Me.Height / 2) - 3, Single.Parse(Me.Width), 6)
+        gvBG.FillRectangle(LGB, 0, CSng(Me.Height / 2) - 3, CSng(Me.Width), 6)
         LGB.Dispose()
 
         'ICON DRAWING
@@ -429,7 +429,7 @@ Namespace Global.PorCastPlayerControls
 
     End Sub
 
-    ''    _"ENUMs
+    'ENUMs
     Public Enum ListViewColorTypes
         Hover1
         Hover2
