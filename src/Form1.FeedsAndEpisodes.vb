@@ -718,12 +718,12 @@ Partial Public Class Form1
         Me.pnlProgressBack.Refresh()
         ' While the pointer is over the volume panel the countdown is paused. Otherwise the panel
         ' hides after four ticks.
-        If Me.VolumeOverBoolean2 = False Then
-            If Me.VolumeOverBoolean = True Then
-                VolumeOver += 1
-                If VolumeOver >= 4 Then
-                    VolumeOver = 0
-                    VolumeOverBoolean = False
+        If Me.MouseOverVolume = False Then
+            If Me.VolumeHideCounting = True Then
+                VolumeHideTicks += 1
+                If VolumeHideTicks >= 4 Then
+                    VolumeHideTicks = 0
+                    VolumeHideCounting = False
                     Me.pnlVolume.Visible = False
                 End If
             End If
@@ -788,19 +788,19 @@ Partial Public Class Form1
         ' Toggles the panel's visibility and restarts the four-tick hide countdown.
         Me.pnlVolume.Visible = Me.pnlVolume.Visible = False
 
-        Me.VolumeOver = 0
-        Me.VolumeOverBoolean = True
-        Me.VolumeOverBoolean2 = False
+        Me.VolumeHideTicks = 0
+        Me.VolumeHideCounting = True
+        Me.MouseOverVolume = False
     End Sub
 
     Private Sub pnlVolume_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlVolume.MouseEnter
-        Me.VolumeOverBoolean2 = True
+        Me.MouseOverVolume = True
     End Sub
 
     Private Sub pnlVolume_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlVolume.MouseLeave
-        Me.VolumeOver = 0
-        Me.VolumeOverBoolean = True
-        Me.VolumeOverBoolean2 = False
+        Me.VolumeHideTicks = 0
+        Me.VolumeHideCounting = True
+        Me.MouseOverVolume = False
     End Sub
 
     Private Sub pnlVolume_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlVolume.LostFocus

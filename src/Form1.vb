@@ -120,9 +120,9 @@ Partial Public Class Form1
     Dim MouseIsDown As Boolean
     Dim MouseDragDown As Boolean
     Dim VolumeDragDown As Boolean
-    Dim VolumeOver As Integer
-    Dim VolumeOverBoolean As Boolean = False
-    Dim VolumeOverBoolean2 As Boolean
+    Dim VolumeHideTicks As Integer
+    Dim VolumeHideCounting As Boolean = False
+    Dim MouseOverVolume As Boolean
 
 #End Region
 

@@ -135,7 +135,7 @@ Public Class RSSReader
             Dim iiiStart As Integer
             Dim iiiEnd As Integer
             Dim sLink As String
-            Dim lengthStart As Integer
+            Dim iTagEnd As Integer
             ' Arrays hold indices 0 to 200. The test runs before each pass, so the last pass
             ' starts at FinPos 199 and writes index 200. Items that are skipped give their index
             ' back and do not count.
@@ -164,16 +164,16 @@ Public Class RSSReader
 
                     iiiStart = FeedContent.IndexOf("<enclosure url=", newStart, newEnd - newStart)
                     If iiiStart > -1 Then
-                        lengthStart = FeedContent.IndexOf(">", iiiStart)
+                        iTagEnd = FeedContent.IndexOf(">", iiiStart)
                         ' The slice runs from "<enclosure url=" up to and including the ">" that
                         ' ends the tag, with or without a closing tag after it, hence the +1.
-                        sLink = FeedContent.Substring(iiiStart, lengthStart - iiiStart + 1)
+                        sLink = FeedContent.Substring(iiiStart, iTagEnd - iiiStart + 1)
                         ' When a type= attribute is present, ".mp3" is looked for only before it.
-                        Dim iIsSWF As Integer = sLink.LastIndexOf("type=")
-                        If iIsSWF = -1 Then
+                        Dim iTypeStart As Integer = sLink.LastIndexOf("type=")
+                        If iTypeStart = -1 Then
                             iiiEnd = sLink.LastIndexOf(".mp3")
                         Else
-                            iiiEnd = sLink.LastIndexOf(".mp3", iIsSWF)
+                            iiiEnd = sLink.LastIndexOf(".mp3", iTypeStart)
                         End If
 
                         ' The slice starts after the 16 characters of <enclosure url=" and ends
